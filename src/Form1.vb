@@ -286,29 +286,27 @@ Public Class Form1
         End If
         ' section Chapitre
         If NombreStreamChapitre > 0 Then
-            ' The chapter count bounds this loop, while the fields are read from the Audio
-            ' collection at the same index.
             For Compteur As Int16 = 0 To NombreStreamChapitre - 1
                 TexteChapitres = LigneDeTraits & My.Resources.chapters & LigneDeTraits
                 SectionEntête(TexteChapitres, LaFonte)
                 TextBox2.AppendText(UneLigneVide)
                 TextBox2.AppendText("Flux numéro : " & Compteur.ToString)
                 TextBox2.AppendText(UneLigneVide)
-                TextBox2.AppendText(TexteDuréeMillis & UnFichier.Audio(Compteur).durationmillis & vbCrLf)
-                TextBox2.AppendText(TexteDuréePrécise & UnFichier.Audio(Compteur).durationstringaccurate & vbCrLf)
-                TextBox2.AppendText(TexteDurée & UnFichier.Audio(Compteur).durationstring & vbCrLf)
-                TextBox2.AppendText(TexteDescription & UnFichier.Audio(Compteur).description & vbCrLf)
+                TextBox2.AppendText(TexteDuréeMillis & UnFichier.Chapters(Compteur).durationmillis & vbCrLf)
+                TextBox2.AppendText(TexteDuréePrécise & UnFichier.Chapters(Compteur).durationstringaccurate & vbCrLf)
+                TextBox2.AppendText(TexteDurée & UnFichier.Chapters(Compteur).durationstring & vbCrLf)
+                TextBox2.AppendText(TexteDescription & UnFichier.Chapters(Compteur).description & vbCrLf)
 
-                TextBox2.AppendText(TexteCodec & UnFichier.Audio(Compteur).codecid & vbCrLf)
-                TextBox2.AppendText(TexteTailleFlux & UnFichier.Audio(Compteur).StreamSize & vbCrLf)
-                TextBox2.AppendText(TexteID & UnFichier.Audio(Compteur).ID & vbCrLf)
-                TextBox2.AppendText(TexteIDFormat & UnFichier.Audio(Compteur).FormatID & vbCrLf)
-                TextBox2.AppendText(TexteFormat & UnFichier.Audio(Compteur).Format & vbCrLf)
-                TextBox2.AppendText(TexteBitrate & UnFichier.Audio(Compteur).Bitrate.ToString & vbCrLf)
-                TextBox2.AppendText(TexteTypeeFlux & UnFichier.Audio(Compteur).streamtype & vbCrLf)
+                TextBox2.AppendText(TexteCodec & UnFichier.Chapters(Compteur).codecid & vbCrLf)
+                TextBox2.AppendText(TexteTailleFlux & UnFichier.Chapters(Compteur).StreamSize & vbCrLf)
+                TextBox2.AppendText(TexteID & UnFichier.Chapters(Compteur).ID & vbCrLf)
+                TextBox2.AppendText(TexteIDFormat & UnFichier.Chapters(Compteur).FormatID & vbCrLf)
+                TextBox2.AppendText(TexteFormat & UnFichier.Chapters(Compteur).Format & vbCrLf)
+                TextBox2.AppendText(TexteBitrate & UnFichier.Chapters(Compteur).Bitrate.ToString & vbCrLf)
+                TextBox2.AppendText(TexteTypeeFlux & UnFichier.Chapters(Compteur).streamtype & vbCrLf)
                 TextBox2.AppendText(UneLigneVide)
                 SectionEntête(DébutPropriété, LaFonte1)
-                ToutCela = UnFichier.audio(Compteur).properties
+                ToutCela = UnFichier.Chapters(Compteur).properties
                 SectionPropriétés(ToutCela)
                 TextBox2.AppendText(DeuxLignesVides)
             Next Compteur
