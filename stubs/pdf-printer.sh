@@ -1,0 +1,12 @@
+#!/usr/bin/env bash
+# Stands in for a real printer: a CUPS server with a CUPS-PDF queue as the default printer, so that
+# Mono's printing and print preview find a printer. A job printed as root lands as a PDF in
+# /var/spool/cups-pdf/ANONYMOUS.
+set -euo pipefail
+pgrep -x cupsd >/dev/null || cupsd
+for attempt in $(seq 1 20); do
+    lpstat -r 2>/dev/null | grep -q "is running" && break
+    sleep 0.5
+done
+lpadmin -p PDF -v cups-pdf:/ -P /usr/share/ppd/cups-pdf/CUPS-PDF_opt.ppd -E
+lpadmin -d PDF
