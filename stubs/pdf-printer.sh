@@ -1,7 +1,7 @@
 #!/usr/bin/env bash
 # Stands in for a real printer: a CUPS server with a CUPS-PDF queue as the default printer, so that
-# Mono's printing and print preview find a printer. A job printed as root lands as a PDF in
-# /var/spool/cups-pdf/ANONYMOUS.
+# Mono's printing and print preview find a printer. A printed job lands as a PDF in ~/PDF of the
+# user who prints (a job with no known user in /var/spool/cups-pdf/ANONYMOUS).
 set -euo pipefail
 pgrep -x cupsd >/dev/null || cupsd
 for attempt in $(seq 1 20); do
