@@ -3,6 +3,9 @@ Imports System.IO
 Imports InfoMédias
 Imports Xunit
 
+' Windows Forms under Mono keeps shared state (the printer table among it): the test classes run one after the other.
+<Assembly: CollectionBehavior(DisableTestParallelization:=True)>
+
 ''' <summary>
 ''' Drives the real Form1 as a user does: path typed in TextBox1, CheckBox2 checked, Button1 clicked.
 ''' </summary>
