@@ -3,7 +3,7 @@
 # Mono's printing and print preview find a printer. A printed job lands as a PDF in ~/PDF of the
 # user who prints (a job with no known user in /var/spool/cups-pdf/ANONYMOUS).
 set -euo pipefail
-pgrep -x cupsd >/dev/null || cupsd
+lpstat -r 2>/dev/null | grep -q "is running" || cupsd
 for attempt in $(seq 1 20); do
     lpstat -r 2>/dev/null | grep -q "is running" && break
     sleep 0.5
