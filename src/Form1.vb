@@ -46,9 +46,8 @@ Public Class Form1
             With OpenFileDialog1
                 .InitialDirectory = My.Computer.FileSystem.SpecialDirectories.MyDocuments
                 .Filter = "Tous les fichiers|*.*"
-                ' The dialog result is not checked, so FileName keeps whatever value the dialog
-                ' already held.
-                .ShowDialog()
+                ' Cancelling the dialog analyses nothing and leaves the report as it was.
+                If .ShowDialog() <> System.Windows.Forms.DialogResult.OK Then Exit Sub
                 NomFichier = .FileName
                 TextBox1.Text = .FileName
             End With

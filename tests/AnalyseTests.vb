@@ -76,6 +76,22 @@ Public Class AnalyseTests
     End Sub
 
     <Fact>
+    Sub AnnulerLeDialogueNAnalyseRien()
+        Using Fenêtre As New Form1, Minuterie As New Timer With {.Interval = 500}
+            Fenêtre.Show()
+            AddHandler Minuterie.Tick, Sub()
+                                           Minuterie.Stop()
+                                           For Each Dialogue As Form In Application.OpenForms.Cast(Of Form).ToList()
+                                               If Dialogue IsNot Fenêtre Then Dialogue.Close()
+                                           Next
+                                       End Sub
+            Minuterie.Start()
+            Fenêtre.Button1.PerformClick()
+            Assert.Equal(String.Empty, Fenêtre.TextBox2.Text)
+        End Using
+    End Sub
+
+    <Fact>
     Sub CheckBox1_GardeLesRapportsPrécédents_SinonLesRemplace()
         Using Fenêtre As New Form1
             Dim Chemin As String = FichierWav()
