@@ -75,6 +75,18 @@ Public Class AnalyseTests
         End Using
     End Sub
 
+    ' A MOV with one video stream and one timecode stream, which MediaInfo lists as "Other" and
+    ' the program as chapters; it holds no audio stream.
+    <Fact>
+    Sub Méthode1_LesChapitresSontLusDansLeursPropresFlux()
+        Using Fenêtre As New Form1
+            Dim Chemin As String = Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "essai-chapitres.mov")
+            Dim Texte As String = Analyser(Fenêtre, Chemin, 1)
+            Dim Chapitres As String = Texte.Substring(Texte.IndexOf("--------------chapters--------------"))
+            Assert.Contains("StreamType : Other", Chapitres)
+        End Using
+    End Sub
+
     <Fact>
     Sub AnnulerLeDialogueNAnalyseRien()
         Using Fenêtre As New Form1, Minuterie As New Timer With {.Interval = 500}
