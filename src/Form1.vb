@@ -275,7 +275,7 @@ Public Class Form1
                 TextBox2.AppendText(TexteTailleFlux & UnFichier.Text(Compteur).StreamSize & vbCrLf)
                 TextBox2.AppendText(TexteTypeeFlux & UnFichier.Text(Compteur).streamtype & vbCrLf)
                 TextBox2.AppendText(TexteID & UnFichier.Text(Compteur).ID & vbCrLf)
-                TextBox2.AppendText(TexteEntrelacé & UnFichier.Text(Compteur).StreamTypeIndex & vbCrLf)
+                TextBox2.AppendText(TexteNuméroFlux & UnFichier.Text(Compteur).StreamTypeIndex & vbCrLf)
                 TextBox2.AppendText(UneLigneVide)
                 SectionEntête(DébutPropriété, LaFonte1)
                 ToutCela = UnFichier.text(Compteur).properties
