@@ -62,10 +62,10 @@ Public Class Form1
         SectionEntête(NomFichier, LaFonte2)
         Dim Video As New MediaFile(NomFichier)
         ' NumericUpDown1 is read-only with a range of 1 to 2, so these are the only two values it
-        ' can reach. The Decimal value compares equal to both 1D and 2.
+        ' can reach.
         With Me.NumericUpDown1
             Select Case .Value
-                Case 1D
+                Case 1
                     Méthode1(Video)
                 Case 2
                     Méthode2(Video)
