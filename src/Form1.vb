@@ -334,8 +334,7 @@ Public Class Form1
         Dim total1 As Integer = TextBox2.Lines.Count
         TextBox2.AppendText(TexteEntête)
         Dim total2 As Integer = TextBox2.Lines.Count
-        Dim Compare As Integer = (total2 - total1)
-        If Compare < 1 Then
+        If total2 - total1 < 1 Then
             ' The caret sits at the end after AppendText, so this is the start of the line that
             ' holds the header.
             TextBox2.SelectionStart = TextBox2.GetFirstCharIndexOfCurrentLine()
@@ -397,9 +396,7 @@ Public Class Form1
             TextBox2.AppendText(TexteTypeDeFlux & Stream.StreamType & vbCrLf)
             TextBox2.AppendText(UneLigneVide)
             SectionEntête(DébutPropriété, LaFonte1)
-            ' This local shadows the ToutCela field, so Méthode1's shared field is left unchanged.
-            Dim ToutCela As Dictionary(Of String, String) = Stream.Properties
-            SectionPropriétés(ToutCela)
+            SectionPropriétés(Stream.Properties)
             TextBox2.AppendText(UneLigneVide)
         Next
     End Sub
@@ -476,8 +473,7 @@ Public Class Form1
         SectionEntête(DébutPropriété, LaFonte1)
         ' Like each stream, the general section ends with its complete property dictionary after
         ' the fixed fields.
-        Dim ToutCela = unfichier.General.Properties
-        sectionpropriétés(ToutCela)
+        SectionPropriétés(unfichier.General.Properties)
         TextBox2.AppendText(DeuxLignesVides)
 
     End Sub
