@@ -60,15 +60,15 @@ Public Class Form1
         ' The file name title is written before the file is opened, so it is the first line of
         ' each report.
         SectionEntête(NomFichier, LaFonte2)
-        Dim Video As New MediaFile(NomFichier)
+        Dim UnFichier As New MediaFile(NomFichier)
         ' NumericUpDown1 is read-only with a range of 1 to 2, so these are the only two values it
         ' can reach.
         With Me.NumericUpDown1
             Select Case .Value
                 Case 1
-                    Méthode1(Video)
+                    Méthode1(UnFichier)
                 Case 2
-                    Méthode2(Video)
+                    Méthode2(UnFichier)
             End Select
         End With
     End Sub
